@@ -120,9 +120,14 @@ Namespace AxOposPOSPrinter_CCO
                 Next
                 Data = System.Text.Encoding.GetEncoding(CharacterSet).GetString(bytes)
             End If
-            ' Escape sequences (ESC|...) set fonts and layout; ESC|nB prints bitmap n set by SetBitmap.
-            Data = Regex.Replace(Data, "\x1B\|(\d*)([a-z]*[A-Z])", Function(m) If(m.Groups(2).Value = "B" AndAlso bitmaps.ContainsKey(Val(m.Groups(1).Value)), "[bitmap " & bitmaps(Val(m.Groups(1).Value)) & "]" & vbCrLf, ""))
-            Return Submit(Data)
+            Return Submit(Regex.Replace(Data, "\x1B\|(\d*)([a-z]*[A-Z])", AddressOf Escape))
+        End Function
+
+        ' Escape sequences (ESC|...) set fonts and layout; ESC|nB prints bitmap n set by SetBitmap.
+        Private Function Escape(ByVal sequence As Match) As String
+            Dim number = Val(sequence.Groups(1).Value)
+            If sequence.Groups(2).Value = "B" AndAlso bitmaps.ContainsKey(number) Then Return "[bitmap " & bitmaps(number) & "]" & vbCrLf
+            Return ""
         End Function
 
         Public Function PrintBarCode(ByVal Station As Integer, ByVal Data As String, ByVal Symbology As Integer, ByVal Height As Integer, ByVal Width As Integer, ByVal Alignment As Integer, ByVal TextPosition As Integer) As Integer
@@ -137,7 +142,8 @@ Namespace AxOposPOSPrinter_CCO
         End Function
 
         Public Function PrintBitmap(ByVal Station As Integer, ByVal FileName As String, ByVal Width As Integer, ByVal Alignment As Integer) As Integer
-            If Check() = 0 AndAlso Not IO.File.Exists(FileName) Then Return Done(109)
+            If Check() <> 0 Then Return Done(Check())
+            If Not IO.File.Exists(FileName) Then Return Done(109)
             Return Submit("[bitmap " & FileName & "]" & vbCrLf)
         End Function
 
