@@ -444,11 +444,11 @@ Friend Class Form1
 		System.Windows.Forms.Application.DoEvents()
 
         Dim StState As String
-        Dim MCBstring, Msg As String
+        Dim foundFile, Msg As String
         Dim tempFile As String
 
 		StState = txtRetrieveSt.Text
-		MCBstring = ""
+		foundFile = ""
 		Msg = ""
 
 		With OPOSPOSPrinter1
@@ -475,8 +475,8 @@ Friend Class Form1
 				End With
 
 				tempFile = My.Application.Info.DirectoryPath & "\demo.xml"
-				MCBstring = Dir(tempFile)
-				If MCBstring <> "" Then Kill(tempFile)
+				foundFile = Dir(tempFile)
+				If foundFile <> "" Then Kill(tempFile)
 
 				FileOpen(1, tempFile, OpenMode.Binary, OpenAccess.Write)
 
