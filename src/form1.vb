@@ -233,53 +233,53 @@ Friend Class Form1
         Str2 = Chr(27) & "|cA" & Chr(27) & "|2fT"
         Str2 = Str2 & "3. This is Font B."
         Str2 = Str2 & Chr(27) & "|N" & Chr(13) & Chr(10)
-        AddList2("ob.PrintNormal()= " & Str((ob.PrintNormal(2, Str2))))
+        AddList2("ob.PrintNormal()= " & Str(ob.PrintNormal(2, Str2)))
         System.Windows.Forms.Application.DoEvents()
 
         Str2 = Chr(27) & "|cA" & Chr(27) & "|2fT"
         Str2 = Str2 & Chr(27) & "|bC"
         Str2 = Str2 & "4. This is Bold Font B."
         Str2 = Str2 & Chr(27) & "|N" & Chr(13) & Chr(10)
-        AddList2("ob.PrintNormal()= " & Str((ob.PrintNormal(2, Str2))))
+        AddList2("ob.PrintNormal()= " & Str(ob.PrintNormal(2, Str2)))
         System.Windows.Forms.Application.DoEvents()
 
         Str2 = Chr(27) & "|cA" & Chr(27) & "|2fT"
         Str2 = Str2 & Chr(27) & "|2C"
         Str2 = Str2 & "5. This is Wide Font B."
         Str2 = Str2 & Chr(27) & "|N" & Chr(13) & Chr(10)
-        AddList2("ob.PrintNormal()= " & Str((ob.PrintNormal(2, Str2))))
+        AddList2("ob.PrintNormal()= " & Str(ob.PrintNormal(2, Str2)))
         System.Windows.Forms.Application.DoEvents()
 
         Str2 = Chr(27) & "|cA" & Chr(27) & "|bC"
         Str2 = Str2 & Chr(27) & "|2C" & Chr(27) & "|2fT"
         Str2 = Str2 & "6. Bold Wide Font B."
         Str2 = Str2 & Chr(27) & "|N" & Chr(13) & Chr(10)
-        AddList2("ob.PrintNormal()= " & Str((ob.PrintNormal(2, Str2))))
+        AddList2("ob.PrintNormal()= " & Str(ob.PrintNormal(2, Str2)))
         System.Windows.Forms.Application.DoEvents()
 
         'TEST FONT A
         Str2 = Chr(27) & "|cA"
         Str2 = Str2 & "7. This is Font A."
         Str2 = Str2 & Chr(27) & "|N" & Chr(13) & Chr(10)
-        AddList2("ob.PrintNormal()= " & Str((ob.PrintNormal(2, Str2))))
+        AddList2("ob.PrintNormal()= " & Str(ob.PrintNormal(2, Str2)))
         System.Windows.Forms.Application.DoEvents()
 
         Str2 = Chr(27) & "|cA" & Chr(27) & "|0fT" & Chr(27) & "|bC"
         Str2 = Str2 & "8. This is Bold Font A."
         Str2 = Str2 & Chr(27) & "|N" & Chr(13) & Chr(10)
-        AddList2("ob.PrintNormal()= " & Str((ob.PrintNormal(2, Str2))))
+        AddList2("ob.PrintNormal()= " & Str(ob.PrintNormal(2, Str2)))
         System.Windows.Forms.Application.DoEvents()
 
         Str2 = Chr(27) & "|cA" & Chr(27) & "|2C"
         Str2 = Str2 & "9. Wide Font A"
         Str2 = Str2 & Chr(27) & "|N" & Chr(13) & Chr(10)
-        AddList2("ob.PrintNormal()= " & Str((ob.PrintNormal(2, Str2))))
+        AddList2("ob.PrintNormal()= " & Str(ob.PrintNormal(2, Str2)))
         System.Windows.Forms.Application.DoEvents()
 
         Str2 = Chr(27) & "|cA" & Chr(27) & "|2C" & Chr(27) & "|bC"
         Str2 = Str2 & "0. Bold Wide Font A"
         Str2 = Str2 & Chr(27) & "|N" & Chr(13) & Chr(10)
-        AddList2("ob.PrintNormal()= " & Str((ob.PrintNormal(2, Str2))))
+        AddList2("ob.PrintNormal()= " & Str(ob.PrintNormal(2, Str2)))
         System.Windows.Forms.Application.DoEvents()
 
         'test international character set
@@ -289,7 +289,7 @@ Friend Class Form1
         ob.PrintNormal(2, "Print chars: 80h~ FFh (CharacterSet=" & LTrim(Str(ob.CharacterSet)) & ")" & Chr(13) & Chr(10))
         Str2 = ""
         For i = 128 To 255
-            Str2 = Str2 & LTrim(Str((i)))
+            Str2 = Str2 & LTrim(Str(i))
         Next i
 
         ob.BinaryConversion = 2
@@ -340,7 +340,7 @@ Friend Class Form1
             BarCode = "1234567890"
             AddList2(".PrintBarCode= " & Str(d.PrintBarCode(2, BarCode, 204, 60, d.RecLineWidth, -2, -13))) ' 'BD-(1 for CODE39 )
 
-            AddList2("ob.PrintNormal()= " & Str((ob.PrintNormal(2, vbCrLf & Chr(27) & "|cA" + BarCode + vbCrLf))))
+            AddList2("ob.PrintNormal()= " & Str(ob.PrintNormal(2, vbCrLf & Chr(27) & "|cA" + BarCode + vbCrLf)))
 
         End If
 
@@ -471,8 +471,6 @@ Friend Class Form1
 				'Do not let this use of a recipt printer display the results on a recipt!
 				'Simple save that info to a temporary xml file that an ebrowser is then told
 				'to display.
-				With OPOSPOSPrinter1
-				End With
 
 				tempFile = My.Application.Info.DirectoryPath & "\demo.xml"
 				foundFile = Dir(tempFile)
@@ -496,7 +494,7 @@ Friend Class Form1
 
         If nowState <> OPOSPOSPrinter1.CtlState Then
             nowState = OPOSPOSPrinter1.CtlState
-            Text2.Text = (PPState(nowState))
+            Text2.Text = PPState(nowState)
         End If
 
 	End Sub
