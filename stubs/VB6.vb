@@ -1,5 +1,5 @@
 ' Stand-in for the members of the VB6 compatibility library that form1.vb calls;
-' that library is not served for this machine.
+' only its reference assembly is served here, and Mono has no implementation of it.
 Namespace Microsoft.VisualBasic.Compatibility.VB6
 
     Public Class FixedLengthString
